@@ -10,19 +10,21 @@ Public Class Page1
 
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
 
-        If Clients.Count <> ClientCount Then
+        SyncLock Clients
+            If Clients.Count <> ClientCount Then
 
-            TextBox1.Text = ""
+                TextBox1.Text = ""
 
-            For i As Integer = 0 To Clients.Count - 1
+                For i As Integer = 0 To Clients.Count - 1
 
-                TextBox1.Text = TextBox1.Text & Clients(i) & vbCrLf
+                    TextBox1.Text = TextBox1.Text & Clients(i) & vbCrLf
 
-            Next
+                Next
 
-            ClientCount = Clients.Count
+                ClientCount = Clients.Count
 
-        End If
+            End If
+        End SyncLock
 
     End Sub
 
@@ -46,7 +48,9 @@ Module Program
 
     Public Sub AddClient(Name As String)
 
-        Clients.Add(Name)
+        SyncLock Clients
+            Clients.Add(Name)
+        End SyncLock
 
     End Sub
 

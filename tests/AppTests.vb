@@ -1,5 +1,6 @@
 Imports System.IO
 Imports System.Threading
+Imports System.Threading.Tasks
 Imports System.Web
 Imports Xunit
 
@@ -22,6 +23,13 @@ Public Class AppTests
     Public Sub HandlerRegistersTheNamedClient()
         Register("name=Ann")
         Assert.Equal("Ann", Program.Clients.Last())
+    End Sub
+
+    <Fact>
+    Public Sub HandlerKeepsEveryClientOfConcurrentRequests()
+        Dim before = Program.Clients.Count
+        Parallel.For(0, 5000, Sub(i) Register("name=C" & i))
+        Assert.Equal(before + 5000, Program.Clients.Count)
     End Sub
 
     <Fact>
